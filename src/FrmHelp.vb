@@ -3,7 +3,7 @@ Public Class FrmHelp
     Private Sub lbl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl1.Click
         lblHelp.Height = GSize(644)
         Pnl.BringToFront()
-        lblHelp.Text = My.Resources.How1
+        lblHelp.Text = FrmH.How1
         lblTitle.Text = lbl1.Text
         MenuItem2.Text = "Contents"
         MenuItem2.Enabled = True
@@ -27,7 +27,7 @@ Public Class FrmHelp
     Private Sub lbl2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl2.Click
         lblHelp.Height = GSize(460)
         Pnl.BringToFront()
-        lblHelp.Text = My.Resources.How2
+        lblHelp.Text = FrmH.How2
         lblTitle.Text = lbl2.Text
         MenuItem2.Text = "Contents"
         MenuItem2.Enabled = True
@@ -36,7 +36,7 @@ Public Class FrmHelp
     Private Sub lbl3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl3.Click
         lblHelp.Height = GSize(288)
         Pnl.BringToFront()
-        lblHelp.Text = My.Resources.How3
+        lblHelp.Text = FrmH.How3
         lblTitle.Text = lbl3.Text
         MenuItem2.Text = "Contents"
         MenuItem2.Enabled = True

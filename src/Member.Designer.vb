@@ -1,3 +1,4 @@
+Namespace OldVersion
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Member
     Inherits System.Windows.Forms.Form
@@ -195,3 +196,4 @@ Partial Class Member
     Friend WithEvents lblPass As System.Windows.Forms.Label
     Friend WithEvents PictureUp As System.Windows.Forms.PictureBox
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+' The older version's membership form. Its own namespace keeps its name from hiding Codes.Member.
+Namespace OldVersion
 Public Class Member
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         ' Only the type is required; an empty user name, password or notes is still saved.
@@ -25,3 +27,4 @@ Public Class Member
         lblPass.Width = Me.Width - lblPass.Left
     End Sub
 End Class
+End Namespace
