@@ -11,6 +11,12 @@ Public Class FrmB
 
     Public lblProgTag, lblTag As String
 
+    Public Sub New()
+        MyBase.New()
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+
     Public Sub LoadLanguage()
         lbl.Text = Lang(22)
         MenuItem1.Text = Lang(24)
