@@ -75,8 +75,6 @@ Public Class FrmP
     Private Sub FrmPass_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If ExitApp() = True Then
             e.Cancel = True
-        Else
-            Application.Exit()
         End If
     End Sub
 
@@ -103,7 +101,8 @@ Public Class FrmP
             fs.Close()
             If Stx <> GetDeviceIDX() Then
                 MessageBox.Show(Lang(72) + vbNewLine + vbNewLine + "For more information contact support@mail.example", "Security tool", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
-                Application.Exit()
+                Me.Close()
+                Exit Sub
             End If
 
         End If
