@@ -19,10 +19,10 @@ Module FBrowse
     End Function
 
     ''' <summary>
-    ''' Returns the last segment, so "\a\b" gives "b".
+    ''' Returns the last segment, so "\a\b" gives "b", whichever separator the host joined it with.
     ''' </summary>
     Public Function GetName(ByVal Path As String) As String
-        Dim S As String = Path
+        Dim S As String = Path.Replace("/", "\")
         If Left(S, 1) = "\" Then S = Right(S, S.Length - 1)
         S = Right(S, S.Length - InStrRev(S, "\"))
         Return S
