@@ -70,7 +70,7 @@ Finish:
                 If MessageBox.Show(Lang(53) & "?" & F, "File exists", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Function
                 System.IO.File.Delete(MeFile)
             End If
-            If System.IO.File.Exists(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetModules()(0).FullyQualifiedName) & "\Temp\" & System.IO.Path.GetFileName(Codes.ProgramPath)) Then
+            If System.IO.File.Exists(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetModules()(0).FullyQualifiedName) & "\Temp\" & F) Then
                 If MessageBox.Show(Lang(53) & "?" & F, "File exists", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Function
                 System.IO.File.Delete(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetModules()(0).FullyQualifiedName) & "\Temp\" & F)
             End If
