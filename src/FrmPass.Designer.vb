@@ -173,6 +173,7 @@ Partial Class FrmP
         Me.lstView.ContextMenu = Me.mnuItem
         Me.lstView.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lstView.HeaderStyle = ColumnHeaderStyle.Nonclickable
+        Me.lstView.MultiSelect = False
         Me.lstView.Location = New System.Drawing.Point(0, 31)
         Me.lstView.Size = New System.Drawing.Size(231, 208)
         Me.lstView.SmallImageList = Me.imgList
