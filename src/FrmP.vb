@@ -654,7 +654,9 @@ CleanUp:            Member.Close()
 
     Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         Dim S As New FrmS
-        S.ShowDialog()
+        ' FrmS answers Abort to end the program: under Mono, an Application.Exit inside the dialog
+        ' would leave this form's message loop running.
+        If S.ShowDialog() = DialogResult.Abort Then Application.Exit()
     End Sub
 
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click

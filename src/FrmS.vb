@@ -100,7 +100,7 @@ Public Class FrmS
             Me.Close()
         Else
             MessageBox.Show(Lang(119), Lang(40), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
-            Application.Exit()
+            Me.DialogResult = DialogResult.Abort
         End If
         Me.Button2.Enabled = True
     End Sub
