@@ -22,6 +22,8 @@ Module Languages
         Codes.FrmPass = New FrmP
         ' ShowDialog blocks until the login form closes, and Main returns after that.
         Codes.FrmPass.ShowDialog()
+        ' Under Mono a form left to the finalizer at exit can crash the process.
+        Codes.FrmPass.Dispose()
     End Sub
     Public Sub ImportLanguage()
         Dim LangKey As OpenNETCF.Win32.RegistryKey
