@@ -128,7 +128,7 @@ Public Class StartTests
     <Fact>
     Sub ChangePasswordNeedsTheOldOneAndSavesTheNewOne()
         Ui.Run(Sub()
-                   Dim P = LogIn("secret")
+                   LogIn("secret").Dispose()
                    Dim Change = Function(Old As String) As Action(Of Form)
                                     Return Sub(F)
                                                Dim S = DirectCast(F, FrmS)
@@ -137,12 +137,17 @@ Public Class StartTests
                                                S.Button2.PerformClick()
                                            End Sub
                                 End Function
-                   Expect(Change("guess"), Press("OK"))
-                   P.MenuItem14.PerformClick()
+                   ' Through Languages.Main, as the program runs: the exit must end its login form's loop.
+                   Expect(Press("OK"), Sub(F)
+                                           Codes.FrmPass.txtP.Text = "secret"
+                                           Codes.FrmPass.btnLogin.PerformClick()
+                                           Codes.FrmPass.MenuItem14.PerformClick()
+                                       End Sub, Change("guess"), Press("OK"))
+                   Languages.Main()
                    Assert.Equal("Invaild old password" & vbCrLf & "Program exits", Seen.Last())
-                   Assert.True(P.IsDisposed)
+                   Assert.True(Codes.FrmPass.IsDisposed)
 
-                   P = LogIn("secret")
+                   Dim P = LogIn("secret")
                    Expect(Change("secret"))
                    P.MenuItem14.PerformClick()
                    Assert.Equal("Please enter your new password :", P.lblp.Text)

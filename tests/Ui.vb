@@ -41,7 +41,9 @@ Module Ui
                 For Each F In Handled.Concat(Application.OpenForms.Cast(Of Form)).ToList() : F.Dispose() : Next
             End Sub)
         T.SetApartmentState(ApartmentState.STA)
-        T.Start() : T.Join()
+        T.IsBackground = True
+        T.Start()
+        If Not T.Join(60000) Then Throw New TimeoutException("The program did not end")
         If Failure IsNot Nothing Then Failure.Throw()
         If Trouble IsNot Nothing Then Trouble.Throw()
     End Sub
