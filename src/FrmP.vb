@@ -101,6 +101,8 @@ Public Class FrmP
             fs.Close()
             If Stx <> GetDeviceIDX() Then
                 MessageBox.Show(Lang(72) + vbNewLine + vbNewLine + "For more information contact support@mail.example", "Security tool", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                ' Closing the login form ends Main's ShowDialog and the program; under Mono an
+                ' Application.Exit during Load crashed ShowDialog.
                 Me.Close()
                 Exit Sub
             End If
