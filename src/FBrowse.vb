@@ -5,6 +5,8 @@ Module FBrowse
     Function Browse() As String
         Dim _F As New FrmF
         _F.txtPath.Text = "\" : _F.LoadList() : _F.ShowDialog()
+        ' Under Mono a form left to the finalizer can crash the process.
+        _F.Dispose()
         Return FolderPath
     End Function
 

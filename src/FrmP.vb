@@ -221,6 +221,7 @@ Public Class FrmP
         HCfile.txtPath.Text = "\"
         HCfile.LoadList()
         HCfile.ShowDialog()
+        HCfile.Dispose()
         If ProgramPath = "" Then Exit Sub
 
         Dim filedir As String
