@@ -389,7 +389,11 @@ Public Class FrmP
             Exit Sub
         End If
         'ask for exit
-        If MessageBox.Show(Lang(93), "Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then Application.Exit()
+        If MessageBox.Show(Lang(93), "Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
+            ' The file stays in Temp: under Mono, Application.Exit raises Closing, which would refuse again.
+            RemoveHandler MyBase.Closing, AddressOf FrmPass_Closing
+            Application.Exit()
+        End If
     End Sub
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
@@ -593,7 +597,8 @@ CleanUp:            Member.Close()
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
 
         Dim FR As New FrmR
-        FR.ShowDialog()
+        ' FrmR answers Abort after a registration to end the program, as FrmS does.
+        If FR.ShowDialog() = DialogResult.Abort Then Application.Exit()
 
     End Sub
 

@@ -47,8 +47,8 @@ Public Class FrmR
             registry.Close()
 
             MessageBox.Show(Languages.Lang(115), Languages.Lang(3), MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
-            ' This ends the whole application, not just this form.
-            Application.Exit()
+            ' Abort tells FrmP to end the whole application, not just this form.
+            Me.DialogResult = DialogResult.Abort
         Else
             MessageBox.Show(Languages.Lang(116), Languages.Lang(3), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
         End If

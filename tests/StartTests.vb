@@ -169,9 +169,9 @@ Public Class StartTests
                    SelectItem(P, "a.png")
                    P.MenuItem8.PerformClick()
                    File.WriteAllText(Stored("a.png"), "in the way")
-                   Expect(Press("OK"), Press("Yes"), Press("OK"))
+                   Expect(Press("OK"), Press("No"))
                    P.MenuItem2.PerformClick()
-                   Assert.StartsWith("The file a.png is still open", Seen(Seen.Count - 3))
+                   Assert.StartsWith("The file a.png is still open", Seen(Seen.Count - 2))
                    Expect(Press("OK"))
                    P.Close()
                    Assert.True(P.Visible)
@@ -181,6 +181,27 @@ Public Class StartTests
                    Assert.True(P.IsDisposed)
                    Assert.Equal("A", File.ReadAllText(Stored("a.png")))
                    Assert.Empty(Directory.GetFiles(Path.Combine(Store, "Temp")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ExitAnywayEndsTheProgramWithTheOpenFileLeftInTemp()
+        Ui.Run(Sub()
+                   Opener()
+                   Hide("a.png", "A")
+                   Expect(Press("OK"), Sub(F)
+                                           Dim P = Codes.FrmPass
+                                           P.txtP.Text = "secret"
+                                           P.btnLogin.PerformClick()
+                                           SelectItem(P, "a.png")
+                                           P.MenuItem8.PerformClick()
+                                           File.WriteAllText(Stored("a.png"), "in the way")
+                                           P.MenuItem2.PerformClick()
+                                       End Sub, Press("OK"), Press("OK"), Press("Yes"))
+                   ' Through Languages.Main, as the program runs: Yes must end its login form's loop.
+                   Languages.Main()
+                   Assert.Equal("Exit anyway?", Seen.Last())
+                   Assert.Equal("A", File.ReadAllText(Path.Combine(Store, "Temp", "a.png")))
                End Sub)
     End Sub
 
