@@ -71,7 +71,7 @@ Partial Class FrmH
         Me.lbl2.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lbl2.ForeColor = System.Drawing.Color.Navy
         Me.lbl2.Location = New System.Drawing.Point(27, 81)
-        Me.lbl2.Size = New System.Drawing.Size(201, 18)
+        Me.lbl2.Size = New System.Drawing.Size(201, 20)
         Me.lbl2.Text = "What is ""Check for owner name"" tool ?"
         '
         'Label3
@@ -112,7 +112,7 @@ Partial Class FrmH
         Me.lbl1.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lbl1.ForeColor = System.Drawing.Color.Navy
         Me.lbl1.Location = New System.Drawing.Point(27, 55)
-        Me.lbl1.Size = New System.Drawing.Size(201, 18)
+        Me.lbl1.Size = New System.Drawing.Size(201, 20)
         Me.lbl1.Text = "I can't add and hide files ."
         '
         'Label4
@@ -128,7 +128,7 @@ Partial Class FrmH
         Me.lbl3.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lbl3.ForeColor = System.Drawing.Color.Navy
         Me.lbl3.Location = New System.Drawing.Point(27, 109)
-        Me.lbl3.Size = New System.Drawing.Size(201, 18)
+        Me.lbl3.Size = New System.Drawing.Size(201, 20)
         Me.lbl3.Text = "Adding files takes alot of time ."
         '
         'mainMenu1
@@ -157,7 +157,7 @@ Partial Class FrmH
         Me.lbl4.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lbl4.ForeColor = System.Drawing.Color.Navy
         Me.lbl4.Location = New System.Drawing.Point(27, 136)
-        Me.lbl4.Size = New System.Drawing.Size(201, 18)
+        Me.lbl4.Size = New System.Drawing.Size(201, 20)
         Me.lbl4.Text = "Should I encrypt my files to hide it ?"
         '
         'lblTitle

@@ -141,7 +141,7 @@ Partial Public Class FrmS
         Me.Button2.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.Button2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.Button2.Location = New System.Drawing.Point(8, 49)
-        Me.Button2.Size = New System.Drawing.Size(100, 19)
+        Me.Button2.Size = New System.Drawing.Size(100, 20)
         Me.Button2.Text = "Change password"
         '
         'txtPass
