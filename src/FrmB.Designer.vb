@@ -50,6 +50,7 @@ Partial Class FrmB
         Me.lstItems.Columns.Add(Me.nName)
         Me.lstItems.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lstItems.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
+        Me.lstItems.MultiSelect = False
         Me.lstItems.Location = New System.Drawing.Point(9, 56)
         Me.lstItems.Size = New System.Drawing.Size(228, 184)
         Me.lstItems.SmallImageList = Me.imgList

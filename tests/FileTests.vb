@@ -52,6 +52,30 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Sub SearchAfterAClickHidesTheFileItFound()
+        Ui.Run(Sub()
+                   Dim Folder = Outside(), Found As String = ""
+                   For Each N In {"beta.doc", "delta.png"} : File.WriteAllText(Path.Combine(Folder, N), N) : Next
+                   Dim P = LogIn()
+                   Expect(Sub(F)
+                              Dim B = DirectCast(F, FrmB)
+                              B.txtPath.Text = Device(Folder)
+                              B.LoadList()
+                              ' A click on the file listed first, then a search for the other one.
+                              Dim Files = B.lstItems.Items.Cast(Of ListViewItem)().Where(Function(I) I.ImageIndex = 0).ToList()
+                              Files(0).Selected = True
+                              Found = Files(1).Text
+                              Expect(Type(Left(Found, 2)), Press("OK"), Press("OK"))
+                              B.lblSearch.PerformClick()
+                              B.MenuItem2.PerformClick()
+                          End Sub)
+                   P.MenuItem3.PerformClick()
+                   Assert.Equal(Found, File.ReadAllText(Stored(Found)))
+                   Assert.Single(Directory.GetFiles(Folder))
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub AddAllFolderFilesMovesEachIntoTheStoreAndCancelStops()
         Ui.Run(Sub()
                    Dim Folder = Outside()
