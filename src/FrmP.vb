@@ -806,7 +806,7 @@ CleanUp:            Member.Close()
     Private Sub lstView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstView.KeyDown
         If e.KeyCode = Keys.Left AndAlso Not cmbType.SelectedIndex = 0 Then cmbType.SelectedIndex = cmbType.SelectedIndex - 1
         If e.KeyCode = Keys.Right AndAlso Not cmbType.SelectedIndex = cmbType.Items.Count - 1 Then cmbType.SelectedIndex = cmbType.SelectedIndex + 1
-        If e.KeyCode = Keys.Enter Then MenuItem8_Click(Nothing, Nothing)
+        ' Enter needs no case here: the list raises ItemActivate for it, which opens the item.
     End Sub
 
     Private Sub lstView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstView.SelectedIndexChanged

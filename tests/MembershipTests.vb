@@ -35,4 +35,22 @@ Public Class MembershipTests
                    Assert.Empty(P.lstView.Items)
                End Sub)
     End Sub
+
+    <Fact>
+    Sub EnterOpensTheSelectedMembershipOnceAndLeftSwitchesTheList()
+        Ui.Run(Sub()
+                   File.WriteAllText(Path.Combine(Store, Codes.Enc("Forum") & ".minf"), String.Join("••", {"Forum", "me", "pw", ""}.Select(AddressOf Codes.Enc)))
+                   Dim P = LogIn()
+                   P.cmbType.SelectedIndex = 2
+                   SelectItem(P, "Forum")
+                   Expect(Sub(F) F.Close())
+                   PressKey(P.lstView, Keys.Enter)
+                   Assert.Equal({"Membership"}, Seen.Skip(2))
+                   PressKey(P.lstView, Keys.Left)
+                   Assert.Equal(1, P.cmbType.SelectedIndex)
+                   ' Nothing is selected in the documents list: Enter opens nothing.
+                   PressKey(P.lstView, Keys.Enter)
+                   Assert.Equal(3, Seen.Count)
+               End Sub)
+    End Sub
 End Class

@@ -89,6 +89,16 @@ Module Ui
         Return Sub(F) F.DialogResult = CType([Enum].Parse(GetType(DialogResult), Caption), DialogResult)
     End Function
 
+    ''' <summary>
+    ''' Presses a key on Target as Mono's message loop delivers it: the control pre-processes the
+    ''' key first, then, unless that used it up, the key goes on to the control's window procedure.
+    ''' </summary>
+    Sub PressKey(ByVal Target As Control, ByVal Code As Keys)
+        Dim Down = Message.Create(Target.Handle, &H100, New IntPtr(Code), IntPtr.Zero)
+        If Target.PreProcessControlMessage(Down) = PreProcessControlState.MessageProcessed Then Return
+        GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {Down})
+    End Sub
+
     ''' <summary>Answers an InputBox with this text.</summary>
     Function Type(ByVal Text As String) As Action(Of Form)
         Return Sub(F)
