@@ -50,13 +50,13 @@ Public Class FrmEncrypt
                 ReDim b(255)
                 sd = ""
                 d1.Read(b, 0, 256)
-                s = System.Text.Encoding.Default.GetString(b, 0, b.Length)
+                s = System.Text.Encoding.GetEncoding(1252).GetString(b, 0, b.Length)
                 prg.Value = ((i + 1) * 50 \ (d1.Length \ 256))
                 Dim z As Integer
                 For z = 0 To s.Length - 1
                     sd = sd & EncLetter(s.Chars(z)) & "•"
                 Next
-                bd = System.Text.Encoding.Default.GetBytes(sd)
+                bd = System.Text.Encoding.GetEncoding(1252).GetBytes(sd)
                 d2.Write(bd, 0, bd.Length)
                 Application.DoEvents()
                 If CancelE Then
@@ -74,14 +74,14 @@ Public Class FrmEncrypt
                 ReDim tempr(d1.Length - d1.Position - 1)
                 d1.Read(tempr, 0, d1.Length - d1.Position)
                 Dim tr As String
-                tr = System.Text.Encoding.Default.GetString(tempr, 0, tempr.Length)
+                tr = System.Text.Encoding.GetEncoding(1252).GetString(tempr, 0, tempr.Length)
                 Dim str As String
                 Dim zz As Integer
                 For zz = 0 To tr.Length - 1
                     str = str & EncLetter(tr.Chars(zz)) & "•"
                 Next
                 Dim btr() As Byte
-                btr = System.Text.Encoding.Default.GetBytes(str)
+                btr = System.Text.Encoding.GetEncoding(1252).GetBytes(str)
                 d2.Write(btr, 0, btr.Length)
                 prg.Value = prg.Maximum
 
@@ -135,7 +135,7 @@ Public Class FrmEncrypt
             ReDim b(255)
             x = ""
             d1.Read(b, 0, 256)
-            max = System.Text.Encoding.Default.GetString(b, 0, b.Length)
+            max = System.Text.Encoding.GetEncoding(1252).GetString(b, 0, b.Length)
             If max.EndsWith("•") = False Then
                 Dim k1 As Integer
                 k1 = InStrRev(max, "•")
@@ -148,7 +148,7 @@ Public Class FrmEncrypt
             For zz = 0 To K.Length - 2
                 x &= DecLetter(K(zz))
             Next
-            bd = System.Text.Encoding.Default.GetBytes(x)
+            bd = System.Text.Encoding.GetEncoding(1252).GetBytes(x)
             d2.Write(bd, 0, bd.Length)
             Application.DoEvents()
             If CancelE Then
@@ -166,7 +166,7 @@ Public Class FrmEncrypt
             ReDim tempr(d1.Length - d1.Position - 1)
             d1.Read(tempr, 0, d1.Length - d1.Position)
             Dim tr As String
-            tr = System.Text.Encoding.Default.GetString(tempr, 0, tempr.Length)
+            tr = System.Text.Encoding.GetEncoding(1252).GetString(tempr, 0, tempr.Length)
             Dim y() As String
             y = Split(tr, "•")
             Dim zz As Integer
@@ -174,7 +174,7 @@ Public Class FrmEncrypt
                 str &= DecLetter(y(zz))
             Next
             Dim btr() As Byte
-            btr = System.Text.Encoding.Default.GetBytes(str)
+            btr = System.Text.Encoding.GetEncoding(1252).GetBytes(str)
             d2.Write(btr, 0, btr.Length)
             prg.Value = prg.Maximum
         End If
