@@ -35,11 +35,12 @@ Public Class FrmEncrypt
 
         End If
         Dim Add As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) & "\" & Enc(File)
+        Dim d1, d2 As System.IO.FileStream
         Try
 
 
-            Dim d1 As New System.IO.FileStream(Add, IO.FileMode.Open)
-            Dim d2 As New System.IO.FileStream(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) & "\" & Enc(File & Ext), IO.FileMode.Create)
+            d1 = New System.IO.FileStream(Add, IO.FileMode.Open)
+            d2 = New System.IO.FileStream(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) & "\" & Enc(File & Ext), IO.FileMode.Create)
 
             Dim s, sd As String
             Dim i As Integer
@@ -97,6 +98,11 @@ Public Class FrmEncrypt
             End If
             Return True
         Catch
+            If Not d1 Is Nothing Then d1.Close()
+            If Not d2 Is Nothing Then
+                d2.Close()
+                System.IO.File.Delete(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) & "\" & Enc(File & Ext))
+            End If
             MessageBox.Show(Lang(62), Lang(11), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             Me.Close()
         End Try
@@ -121,71 +127,81 @@ Public Class FrmEncrypt
         Dim Add As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) & "\" & Enc(File)
         Dim Add2 As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) & "\" & Enc(System.IO.Path.GetFileNameWithoutExtension(File))
 
-        Dim d1 As New System.IO.FileStream(Add, IO.FileMode.Open)
-        Dim d2 As New System.IO.FileStream(Add2, IO.FileMode.Create)
-        Dim x As String
-        Dim s As Integer
-        Dim b(), bd() As Byte
-        Dim max As String
-        Dim str As String
+        Dim d1, d2 As System.IO.FileStream
+        Try
+            d1 = New System.IO.FileStream(Add, IO.FileMode.Open)
+            d2 = New System.IO.FileStream(Add2, IO.FileMode.Create)
+            Dim x As String
+            Dim s As Integer
+            Dim b(), bd() As Byte
+            Dim max As String
+            Dim str As String
 
-        prg.Maximum = 50
-        For s = 0 To (d1.Length \ 256) - 1
-            Dim K() As String
-            ReDim b(255)
-            x = ""
-            d1.Read(b, 0, 256)
-            max = System.Text.Encoding.GetEncoding(1252).GetString(b, 0, b.Length)
-            If max.EndsWith("•") = False Then
-                Dim k1 As Integer
-                k1 = InStrRev(max, "•")
-                d1.Position -= (256 - k1)
-                max = max.Substring(0, k1)
+            prg.Maximum = 50
+            For s = 0 To (d1.Length \ 256) - 1
+                Dim K() As String
+                ReDim b(255)
+                x = ""
+                d1.Read(b, 0, 256)
+                max = System.Text.Encoding.GetEncoding(1252).GetString(b, 0, b.Length)
+                If max.EndsWith("•") = False Then
+                    Dim k1 As Integer
+                    k1 = InStrRev(max, "•")
+                    d1.Position -= (256 - k1)
+                    max = max.Substring(0, k1)
+                End If
+                prg.Value = ((s + 1) * 50 \ (d1.Length \ 256))
+                K = Split(max, "•")
+                Dim zz As Integer
+                For zz = 0 To K.Length - 2
+                    x &= DecLetter(K(zz))
+                Next
+                bd = System.Text.Encoding.GetEncoding(1252).GetBytes(x)
+                d2.Write(bd, 0, bd.Length)
+                Application.DoEvents()
+                If CancelE Then
+                    d1.Close()
+                    d2.Close()
+                    System.IO.File.Delete(Add2)
+                    btnCancel.Enabled = True
+                    Return False
+
+                End If
+            Next s
+
+            If d1.Position < d1.Length Then
+                Dim tempr() As Byte
+                ReDim tempr(d1.Length - d1.Position - 1)
+                d1.Read(tempr, 0, d1.Length - d1.Position)
+                Dim tr As String
+                tr = System.Text.Encoding.GetEncoding(1252).GetString(tempr, 0, tempr.Length)
+                Dim y() As String
+                y = Split(tr, "•")
+                Dim zz As Integer
+                For zz = 0 To y.Length - 2
+                    str &= DecLetter(y(zz))
+                Next
+                Dim btr() As Byte
+                btr = System.Text.Encoding.GetEncoding(1252).GetBytes(str)
+                d2.Write(btr, 0, btr.Length)
+                prg.Value = prg.Maximum
             End If
-            prg.Value = ((s + 1) * 50 \ (d1.Length \ 256))
-            K = Split(max, "•")
-            Dim zz As Integer
-            For zz = 0 To K.Length - 2
-                x &= DecLetter(K(zz))
-            Next
-            bd = System.Text.Encoding.GetEncoding(1252).GetBytes(x)
-            d2.Write(bd, 0, bd.Length)
-            Application.DoEvents()
-            If CancelE Then
-                d1.Close()
+            d1.Close()
+            d2.Close()
+            SetAttr(Add2)
+            If Not Hidemsgs Then
+                MessageBox.Show(Lang(66) & System.IO.Path.GetFileNameWithoutExtension(File) & " " & Lang(52) & ".", "Decrypt File", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            End If
+            System.IO.File.Delete(Add)
+            Return True
+        Catch
+            If Not d1 Is Nothing Then d1.Close()
+            If Not d2 Is Nothing Then
                 d2.Close()
                 System.IO.File.Delete(Add2)
-                btnCancel.Enabled = True
-                Return False
-
             End If
-        Next s
-
-        If d1.Position < d1.Length Then
-            Dim tempr() As Byte
-            ReDim tempr(d1.Length - d1.Position - 1)
-            d1.Read(tempr, 0, d1.Length - d1.Position)
-            Dim tr As String
-            tr = System.Text.Encoding.GetEncoding(1252).GetString(tempr, 0, tempr.Length)
-            Dim y() As String
-            y = Split(tr, "•")
-            Dim zz As Integer
-            For zz = 0 To y.Length - 2
-                str &= DecLetter(y(zz))
-            Next
-            Dim btr() As Byte
-            btr = System.Text.Encoding.GetEncoding(1252).GetBytes(str)
-            d2.Write(btr, 0, btr.Length)
-            prg.Value = prg.Maximum
-        End If
-        d1.Close()
-        d2.Close()
-        SetAttr(Add2)
-        If Not Hidemsgs Then
-            MessageBox.Show(Lang(66) & System.IO.Path.GetFileNameWithoutExtension(File) & " " & Lang(52) & ".", "Decrypt File", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
-        End If
-        System.IO.File.Delete(Add)
-        Return True
+            MessageBox.Show(Lang(62), Lang(11), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+        End Try
     End Function
     Public Function EncLetter(ByVal Letter As Char) As Integer
         Return AscW(Letter) - 8
