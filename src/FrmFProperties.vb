@@ -47,6 +47,7 @@ Public Class FrmFProperties
             End If
             fs.Close()
         Catch
+            If Not fs Is Nothing Then fs.Close()
             MessageBox.Show(Languages.Lang(62), Languages.Lang(69), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Me.Close()
         End Try

@@ -241,7 +241,7 @@ Public Class FileTests
     <Fact>
     Sub PropertiesShowNameSizeAndType()
         Ui.Run(Sub()
-                   Hide("notes.txt", New String("x"c, 2048)) : Hide("plan.doc.docenc", "x")
+                   Hide("notes.txt", New String("x"c, 2048)) : Hide("plan.doc.docenc", "x") : Hide("readme")
                    Dim P = LogIn()
                    Dim Shown As New List(Of String)
                    Dim Read As Action(Of Form) = Sub(F)
@@ -256,6 +256,14 @@ Public Class FileTests
                        P.MenuItem19.PerformClick()
                    Next
                    Assert.Equal({"notes.txt|2 KB|TXT File", "plan.doc|1 Byte|Encrypted DOC File"}, Shown)
+
+                   ' A name with no extension has no type to show: the file is left closed.
+                   P.cmbType.SelectedIndex = 0
+                   SelectItem(P, "readme")
+                   Expect(Press("OK"))
+                   P.MenuItem19.PerformClick()
+                   Assert.Equal("Make sure the file is not open in the background.", Seen.Last())
+                   File.Open(Stored("readme"), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
                End Sub)
     End Sub
 End Class
