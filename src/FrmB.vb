@@ -41,26 +41,29 @@ Public Class FrmB
         If txtPath.Text <> "\" Then
             lstItems.Items.Add(New ListViewItem("..."))
         End If
-        directories = System.IO.Directory.GetDirectories(txtPath.Text)
+        Try
+            directories = System.IO.Directory.GetDirectories(txtPath.Text)
 
-        For i As Integer = 0 To directories.Length - 1
-            Dim newItem As ListViewItem = New ListViewItem()
-            newItem.Text = GetName(directories(i))
-            ' ImageIndex 1 marks folders and 0 marks files. The event handlers tell rows apart
-            ' only by this value.
-            newItem.ImageIndex = 1
-            lstItems.Items.Add(newItem)
-        Next
-        directories = System.IO.Directory.GetFiles(txtPath.Text)
+            For i As Integer = 0 To directories.Length - 1
+                Dim newItem As ListViewItem = New ListViewItem()
+                newItem.Text = GetName(directories(i))
+                ' ImageIndex 1 marks folders and 0 marks files. The event handlers tell rows apart
+                ' only by this value.
+                newItem.ImageIndex = 1
+                lstItems.Items.Add(newItem)
+            Next
+            directories = System.IO.Directory.GetFiles(txtPath.Text)
 
-        For i As Integer = 0 To directories.Length - 1
-            Dim newItem As ListViewItem = New ListViewItem()
-            newItem.Text = GetName(directories(i))
-            newItem.ImageIndex = 0
-            lstItems.Items.Add(newItem)
-        Next
-        lstItems.EndUpdate()
-        lbl.Text = lblTag
+            For i As Integer = 0 To directories.Length - 1
+                Dim newItem As ListViewItem = New ListViewItem()
+                newItem.Text = GetName(directories(i))
+                newItem.ImageIndex = 0
+                lstItems.Items.Add(newItem)
+            Next
+        Finally
+            lstItems.EndUpdate()
+            lbl.Text = lblTag
+        End Try
     End Sub
 
     Private Sub lstItems_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstItems.ItemActivate
@@ -69,7 +72,13 @@ Public Class FrmB
             ' Example: "\Temp\" & "Docs" & "\" gives "\Temp\Docs\".
             txtPath.Text = txtPath.Text & lstItems.Items(lstItems.SelectedIndices(0)).Text & "\"
             lblProg.Text = ""
-            LoadList()
+            Try
+                LoadList()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Browser", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                txtPath.Text = UpOne(txtPath.Text)
+                LoadList()
+            End Try
         ElseIf lstItems.Items(lstItems.SelectedIndices(0)).ImageIndex = 0 Then
             lblProg.Text = lstItems.Items(lstItems.SelectedIndices(0)).Text
             ' The folder is kept apart from the shown name. Select joins them, for example
@@ -87,7 +96,11 @@ Public Class FrmB
             If lstItems.Items(lstItems.SelectedIndices(0)).Text = "..." Then
                 txtPath.Text = UpOne(txtPath.Text)
                 lblProg.Text = ""
-                LoadList()
+                Try
+                    LoadList()
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Browser", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                End Try
             End If
             If lstItems.Items(lstItems.SelectedIndices(0)).ImageIndex = 0 Then
                 lblProg.Text = lstItems.Items(lstItems.SelectedIndices(0)).Text
@@ -124,7 +137,7 @@ Public Class FrmB
             ' This is a case-insensitive prefix match. Left returns the whole name when it is
             ' shorter than the search text.
             If LCase(Strings.Left(lstItems.Items(i).Text, st.Length)) = LCase(st) Then
-                If lstItems.Items(i).ImageIndex <> 1 Then
+                If lstItems.Items(i).ImageIndex = 0 Then
                     MessageBox.Show(Lang(59) & vbCrLf & lstItems.Items(i).Text, "Search", MessageBoxButtons.OK, _
                     MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     ' Selecting the row raises SelectedIndexChanged, which fills lblProg so Select

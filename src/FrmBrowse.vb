@@ -21,25 +21,28 @@ Public Class FrmBrowse
         If txtPath.Text <> "\" Then
             lstItems.Items.Add(New ListViewItem("..."))
         End If
-        Dim all() As String = Directory.GetDirectories(txtPath.Text)
-        Dim i As Integer
-        Dim lsv As ListViewItem
-        For i = 0 To all.Length - 1
-            lsv = New ListViewItem
-            lsv.Text = FBrowse.GetName(all(i))
-            lsv.ImageIndex = 1
-            lstItems.Items.Add(lsv)
-        Next
-        all = Directory.GetFiles(txtPath.Text)
-        For i = 0 To all.Length - 1
-            lsv = New ListViewItem
-            lsv.Text = FBrowse.GetName(all(i))
-            lsv.ImageIndex = 0
-            lstItems.Items.Add(lsv)
-        Next
-        lstItems.EndUpdate()
+        Try
+            Dim all() As String = Directory.GetDirectories(txtPath.Text)
+            Dim i As Integer
+            Dim lsv As ListViewItem
+            For i = 0 To all.Length - 1
+                lsv = New ListViewItem
+                lsv.Text = FBrowse.GetName(all(i))
+                lsv.ImageIndex = 1
+                lstItems.Items.Add(lsv)
+            Next
+            all = Directory.GetFiles(txtPath.Text)
+            For i = 0 To all.Length - 1
+                lsv = New ListViewItem
+                lsv.Text = FBrowse.GetName(all(i))
+                lsv.ImageIndex = 0
+                lstItems.Items.Add(lsv)
+            Next
+        Finally
+            lstItems.EndUpdate()
 
-        lbl.Text = lbl.Tag
+            lbl.Text = lbl.Tag
+        End Try
     End Sub
 
     Private Sub lstItems_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstItems.ItemActivate
@@ -52,7 +55,13 @@ Public Class FrmBrowse
             ' txtPath always ends with "\", so "\Temp\" plus "Docs" plus "\" gives "\Temp\Docs\".
             txtPath.Text = txtPath.Text & lstItems.Items.Item(lstItems.SelectedIndices(0)).Text & "\"
             lblProg.Text = ""
-            LoadList()
+            Try
+                LoadList()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Browser", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                txtPath.Text = FBrowse.UpOne(txtPath.Text)
+                LoadList()
+            End Try
         ElseIf lstItems.Items.Item(lstItems.SelectedIndices(0)).ImageIndex = 0 Then
             lblProg.Text = lstItems.Items.Item(lstItems.SelectedIndices(0)).Text
             ' The folder goes in Tag and the file name in Text; MenuItem2_Click joins them into
@@ -72,7 +81,11 @@ Public Class FrmBrowse
             If lstItems.Items.Item(lstItems.SelectedIndices(0)).Text = "..." Then
                 txtPath.Text = FBrowse.UpOne(txtPath.Text)
                 lblProg.Text = ""
-                LoadList()
+                Try
+                    LoadList()
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "Browser", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                End Try
             End If
             If lstItems.Items.Item(lstItems.SelectedIndices(0)).ImageIndex = 0 Then
                 lblProg.Text = lstItems.Items.Item(lstItems.SelectedIndices(0)).Text
@@ -111,7 +124,7 @@ Public Class FrmBrowse
             ' whole.
             If LCase(Microsoft.VisualBasic.Left(lstItems.Items.Item(i).Text, s.Length)) = LCase(s) Then
                 ' Folders are skipped, and the first matching file in list order wins.
-                If lstItems.Items.Item(i).ImageIndex <> 1 Then
+                If lstItems.Items.Item(i).ImageIndex = 0 Then
                     MessageBox.Show("File Found :" & vbCrLf & lstItems.Items.Item(i).Text, "Search", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     lstItems.Items.Item(i).Selected = True
                     Exit Sub

@@ -43,10 +43,16 @@ Public Class FrmF
     End Sub
     Private Sub lst_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles lst.ItemActivate
         If lst.SelectedIndices.Count = 0 Then Exit Sub
-        If txtPath.Text = "..." Then Exit Sub
+        If lst.Items(lst.SelectedIndices(0)).Text = "..." Then Exit Sub
         ' The trailing "\" keeps txtPath ready for the next name to be appended.
         txtPath.Text += lst.Items(lst.SelectedIndices(0)).Text + "\"
-        LoadList()
+        Try
+            LoadList()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Browse", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            txtPath.Text = FBrowse.UpOne(txtPath.Text)
+            LoadList()
+        End Try
     End Sub
     Private Sub lst_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lst.SelectedIndexChanged
         If lst.SelectedIndices.Count = 0 Then Exit Sub

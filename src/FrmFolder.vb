@@ -48,14 +48,20 @@ End Sub
 
     Private Sub lst_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles lst.ItemActivate
         If lst.SelectedIndices.Count = 0 Then Return
-        If txtPath.Text = "..." Then Return
+        If lst.Items(lst.SelectedIndices(0)).Text = "..." Then Return
 
         ' if the user selects an item, then add it to the path 
         ' and reload the list
         txtPath.Text = txtPath.Text & lst.Items(lst.SelectedIndices(0)).Text & "\"
         ' Example: "\" with "Temp" activated becomes "\Temp\", which keeps the trailing
         ' backslash.
-        LoadList()
+        Try
+            LoadList()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Browse", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            txtPath.Text = FBrowse.UpOne(txtPath.Text)
+            LoadList()
+        End Try
     End Sub
 
     Private Sub lst_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lst.SelectedIndexChanged

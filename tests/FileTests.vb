@@ -11,6 +11,23 @@ Public Class FileTests
         Next
     End Function
 
+    Private Shared Function Row(ByVal List As ListView, ByVal Text As String) As ListViewItem
+        Return List.Items.Cast(Of ListViewItem)().First(Function(I) I.Text = Text)
+    End Function
+
+    ''' <summary>
+    ''' Lists a browser's folder, removes its subfolder Folder as another program would, then
+    ''' opens that subfolder's row with Enter and answers the box that says it cannot be read.
+    ''' </summary>
+    Private Shared Sub Vanish(ByVal List As ListView, ByVal Load As Action, ByVal Folder As String)
+        Load()
+        Directory.Delete(Folder)
+        Row(List, Path.GetFileName(Folder)).Selected = True
+        Expect(Press("OK"))
+        PressKey(List, Keys.Enter)
+        Assert.Contains(Path.GetFileName(Folder), Seen.Last())
+    End Sub
+
     ''' <summary>Tools > Add file or document, through the file browser and its search.</summary>
     Private Shared Sub AddFile(ByVal P As FrmP, ByVal Folder As String, ByVal Search As String)
         Expect(Sub(F)
@@ -48,6 +65,19 @@ Public Class FileTests
                    Assert.Equal({"Search", "File Found :" & vbCrLf & "alpha.txt", "File is hidden now."}, Seen.Skip(3))
                    Assert.Equal("a", File.ReadAllText(Stored("alpha.txt")))
                    Assert.False(File.Exists(Path.Combine(Folder, "alpha.txt")))
+
+                   ' A folder that is gone by the time it is opened: the browser says so and stays where it was.
+                   File.WriteAllText(Path.Combine(Folder, "beta.txt"), "b")
+                   Expect(Sub(F)
+                              Dim B = DirectCast(F, FrmB)
+                              B.txtPath.Text = Device(Folder)
+                              Vanish(B.lstItems, AddressOf B.LoadList, Path.Combine(Folder, "sub"))
+                              Assert.Equal("Browse", B.lbl.Text)
+                              Row(B.lstItems, "beta.txt").Selected = True
+                              B.MenuItem2.PerformClick()
+                          End Sub, Press("OK"))
+                   P.MenuItem3.PerformClick()
+                   Assert.Equal("b", File.ReadAllText(Stored("beta.txt")))
                End Sub)
     End Sub
 
@@ -224,10 +254,17 @@ Public Class FileTests
     Sub UnHideAndUnHideAllPutFilesInTheChosenFolder()
         Ui.Run(Sub()
                    Dim Folder = Outside()
+                   Directory.CreateDirectory(Path.Combine(Folder, "sub"))
                    Hide("a.png", "A") : Hide("b.png", "B") : Hide("c.png", "C")
                    Dim P = LogIn()
                    SelectItem(P, "a.png")
-                   Expect(Choose(Folder), Press("OK"))
+                   Expect(Sub(F)
+                              Dim B = DirectCast(F, FrmF)
+                              B.txtPath.Text = Device(Folder)
+                              Vanish(B.lst, AddressOf B.LoadList, Path.Combine(Folder, "sub"))
+                              Assert.Equal(Device(Folder), B.txtPath.Text)
+                              Choose(Folder)(F)
+                          End Sub, Press("OK"))
                    P.MenuItem9.PerformClick()
                    Assert.Equal("A", File.ReadAllText(Path.Combine(Folder, "a.png")))
                    Expect(Choose(Folder), Press("OK"))
