@@ -759,12 +759,16 @@ CleanUp:            Member.Close()
             If lstView.Items(i).ImageIndex <> 6 Then
                 lblPass.Text = CStr(((i + 1) * 100) \ lstView.Items.Count) + "%"
                 Application.DoEvents()
-                If File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(i).Text))) Then
-                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(i).Text)), FBrowse.FolderPath + CStr(lstView.Items(i).Text))
-                ElseIf (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(i).Text))) Then
-                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(i).Text), FBrowse.FolderPath + CStr(lstView.Items(i).Text))
+                Try
+                    If File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(i).Text))) Then
+                        File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(i).Text)), FBrowse.FolderPath + CStr(lstView.Items(i).Text))
+                    ElseIf (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(i).Text))) Then
+                        File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(i).Text), FBrowse.FolderPath + CStr(lstView.Items(i).Text))
 
-                End If
+                    End If
+                Catch
+                    MessageBox.Show(Lang(103) + CStr(lstView.Items(i).Text) + " .", "UnHide all", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                End Try
             End If
         Next
         MessageBox.Show(Lang(52) + ".", "UnHide all", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)

@@ -255,6 +255,7 @@ Public Class FileTests
         Ui.Run(Sub()
                    Dim Folder = Outside()
                    Directory.CreateDirectory(Path.Combine(Folder, "sub"))
+                   File.WriteAllText(Path.Combine(Folder, "b.png"), "mine")
                    Hide("a.png", "A") : Hide("b.png", "B") : Hide("c.png", "C")
                    Dim P = LogIn()
                    SelectItem(P, "a.png")
@@ -267,11 +268,13 @@ Public Class FileTests
                           End Sub, Press("OK"))
                    P.MenuItem9.PerformClick()
                    Assert.Equal("A", File.ReadAllText(Path.Combine(Folder, "a.png")))
-                   Expect(Choose(Folder), Press("OK"))
+                   ' The folder already holds a b.png: that one stays hidden, the rest go on.
+                   Expect(Choose(Folder), Press("OK"), Press("OK"))
                    P.mnuUn.PerformClick()
+                   Assert.Equal({"Unable to unHide b.png .", "Completed."}, Seen.Skip(Seen.Count - 2))
                    Assert.Equal("C", File.ReadAllText(Path.Combine(Folder, "c.png")))
-                   Assert.Equal(3, Directory.GetFiles(Folder).Length)
-                   Assert.Empty(P.lstView.Items)
+                   Assert.Equal("mine", File.ReadAllText(Path.Combine(Folder, "b.png")))
+                   Assert.Equal({"b.png:5"}, Listed(P))
                End Sub)
     End Sub
 
