@@ -192,6 +192,7 @@ Public Class FrmP
             Catch
                 MessageBox.Show(Lang(80), "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             End Try
+            RgK.Close()
         ElseIf txtP.Text = GetPass() Then
             cmbType.SelectedIndex = 0
             pnlP.Visible = True
@@ -500,8 +501,8 @@ CleanUp:            Member.Close()
                             Dim myProcessR As OpenNETCF.Diagnostics.Process
                             myProcessR = (OpenNETCF.Diagnostics.Process.Start(myStartInfoR))
                         End If
-                    Catch
-
+                    Catch ex As Exception
+                        MessageBox.Show(CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + vbNewLine + ex.Message, "Open", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                     End Try
                 End Try
         End Select
@@ -549,6 +550,7 @@ CleanUp:            Member.Close()
                         If Not Del Then MessageBox.Show(Lang(63) + CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + " .", "Delete file", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                     End If
                 Catch
+                    MessageBox.Show(Lang(100) + CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + " ." + vbNewLine + Lang(101), "Delete file", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 End Try
             Case 2 'Membership deletion
                 Try
@@ -705,8 +707,8 @@ CleanUp:            Member.Close()
                             Dim myProcessR As OpenNETCF.Diagnostics.Process
                             myProcessR = (OpenNETCF.Diagnostics.Process.Start(myStartInfoR))
                         End If
-                    Catch
-
+                    Catch ex As Exception
+                        MessageBox.Show(CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + vbNewLine + ex.Message, "Beam", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                     End Try
                 End Try
         End Select
