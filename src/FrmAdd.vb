@@ -83,8 +83,7 @@ Finish:
     End Function
 
     Private Sub lblFile_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblFile.TextChanged
-        If lblFile.Text = "" Then Label1.Text = Lang(20)
-        Label1.Text = Lang(131)
+        If lblFile.Text = "" Then Label1.Text = Lang(20) Else Label1.Text = Lang(131)
     End Sub
 
     Private Sub FrmAdd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
