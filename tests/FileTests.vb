@@ -11,10 +11,6 @@ Public Class FileTests
         Next
     End Function
 
-    Private Shared Function Row(ByVal List As ListView, ByVal Text As String) As ListViewItem
-        Return List.Items.Cast(Of ListViewItem)().First(Function(I) I.Text = Text)
-    End Function
-
     ''' <summary>
     ''' Lists a browser's folder, removes its subfolder Folder as another program would, then
     ''' opens that subfolder's row with Enter and answers the box that says it cannot be read.
@@ -22,7 +18,7 @@ Public Class FileTests
     Private Shared Sub Vanish(ByVal List As ListView, ByVal Load As Action, ByVal Folder As String)
         Load()
         Directory.Delete(Folder)
-        Row(List, Path.GetFileName(Folder)).Selected = True
+        SelectItem(List, Path.GetFileName(Folder))
         Expect(Press("OK"))
         PressKey(List, Keys.Enter)
         Assert.Contains(Path.GetFileName(Folder), Seen.Last())
@@ -73,7 +69,7 @@ Public Class FileTests
                               B.txtPath.Text = Device(Folder)
                               Vanish(B.lstItems, AddressOf B.LoadList, Path.Combine(Folder, "sub"))
                               Assert.Equal("Browse", B.lbl.Text)
-                              Row(B.lstItems, "beta.txt").Selected = True
+                              SelectItem(B.lstItems, "beta.txt")
                               B.MenuItem2.PerformClick()
                           End Sub, Press("OK"))
                    P.MenuItem3.PerformClick()

@@ -135,7 +135,7 @@ Module Ui
                    Dim B = DirectCast(F, FrmF)
                    B.txtPath.Text = Device(Path.GetDirectoryName(Folder))
                    B.LoadList()
-                   B.lst.Items.Cast(Of ListViewItem)().First(Function(I) I.Text = Path.GetFileName(Folder)).Selected = True
+                   SelectItem(B.lst, Path.GetFileName(Folder))
                    B.MenuItem2.PerformClick()
                End Sub
     End Function
@@ -167,7 +167,11 @@ Module Ui
     End Function
 
     Sub SelectItem(ByVal P As FrmP, ByVal Text As String)
-        P.lstView.Items.Cast(Of ListViewItem)().First(Function(I) I.Text = Text).Selected = True
+        SelectItem(P.lstView, Text)
+    End Sub
+
+    Sub SelectItem(ByVal List As ListView, ByVal Text As String)
+        List.Items.Cast(Of ListViewItem)().First(Function(I) I.Text = Text).Selected = True
     End Sub
 
     ''' <summary>Hides a file in the store as the program does: under its encoded name.</summary>
