@@ -217,12 +217,12 @@ Public Class FrmP
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         ProgramPath = ""
-        Dim HCfile As New FrmB
-        HCfile.lbl.Text = Lang(22)
-        HCfile.txtPath.Text = "\"
-        HCfile.LoadList()
-        HCfile.ShowDialog()
-        HCfile.Dispose()
+        Dim FB As New FrmB
+        FB.lbl.Text = Lang(22)
+        FB.txtPath.Text = "\"
+        FB.LoadList()
+        FB.ShowDialog()
+        FB.Dispose()
         If ProgramPath = "" Then Exit Sub
 
         Dim filedir As String
@@ -436,7 +436,7 @@ Public Class FrmP
                 'Open file for reading
                 Try
                     Member = New FrmMembership
-                    Dim fileMember As StreamReader = File.OpenText(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(lstView.SelectedIndices(0)).Text)) + ".minf")
+                    Dim fileMember As StreamReader = File.OpenText(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(lstView.SelectedIndices(0)).Text) + ".minf")
                     Dim Sid As String()
                     Dim CurMem As String
                     Sid = Split(fileMember.ReadToEnd, "••")
@@ -463,7 +463,7 @@ Public Class FrmP
                         End If
                     Loop
                     'Delete old 
-                    File.Delete(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(lstView.SelectedIndices(0)).Text)) + ".minf")
+                    File.Delete(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(lstView.SelectedIndices(0)).Text) + ".minf")
                     'Create new one
                     Dim w As StreamWriter = File.CreateText(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + memType + ".minf")
                     w.Write(memType + "••" + memUser + "••" + memPass + "••" + memNotes)
@@ -479,30 +479,27 @@ CleanUp:            Member.Close()
                 End Try
             Case 0, 1 'Files or Documents selected
                 Try
-                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(lstView.SelectedIndices(0)).Text)), Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))
+                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(lstView.SelectedIndices(0)).Text), Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text)
 
                     Dim myStartInfoR As New OpenNETCF.Diagnostics.ProcessStartInfo()
                     myStartInfoR.UseShellExecute = True
-                    myStartInfoR.FileName = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text)
+                    myStartInfoR.FileName = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text
 
                     ' Start the process with the info we specified.
-                    Dim myProcessR As OpenNETCF.Diagnostics.Process
-                    myProcessR = (OpenNETCF.Diagnostics.Process.Start(myStartInfoR))
-                    myStartInfoR = Nothing
+                    OpenNETCF.Diagnostics.Process.Start(myStartInfoR)
                 Catch
                     Try
-                        If (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))) Then
+                        If (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text)) Then
 
                             Dim myStartInfoR As New OpenNETCF.Diagnostics.ProcessStartInfo()
                             myStartInfoR.UseShellExecute = True
-                            myStartInfoR.FileName = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text)
+                            myStartInfoR.FileName = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text
 
                             ' Start the process with the info we specified.
-                            Dim myProcessR As OpenNETCF.Diagnostics.Process
-                            myProcessR = (OpenNETCF.Diagnostics.Process.Start(myStartInfoR))
+                            OpenNETCF.Diagnostics.Process.Start(myStartInfoR)
                         End If
                     Catch ex As Exception
-                        MessageBox.Show(CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + vbNewLine + ex.Message, "Open", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                        MessageBox.Show(lstView.Items(lstView.SelectedIndices(0)).Text + vbNewLine + ex.Message, "Open", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                     End Try
                 End Try
         End Select
@@ -532,7 +529,7 @@ CleanUp:            Member.Close()
             If cmbType.SelectedIndex = 1 Then fileName = fileName + ".docenc"
         End If
         If Not Del Then
-            If MessageBox.Show(Lang(98) + CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + "?", "Delete file", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+            If MessageBox.Show(Lang(98) + lstView.Items(lstView.SelectedIndices(0)).Text + "?", "Delete file", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
         End If
 
         Select Case cmbType.SelectedIndex
@@ -547,18 +544,18 @@ CleanUp:            Member.Close()
                         If Not Del Then MessageBox.Show("-" + Lang(99), "Delete file", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                         If Not Del Then cmbType_SelectedIndexChanged(Nothing, Nothing)
                     Else
-                        If Not Del Then MessageBox.Show(Lang(63) + CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + " .", "Delete file", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                        If Not Del Then MessageBox.Show(Lang(63) + lstView.Items(lstView.SelectedIndices(0)).Text + " .", "Delete file", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                     End If
                 Catch
-                    MessageBox.Show(Lang(100) + CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + " ." + vbNewLine + Lang(101), "Delete file", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                    MessageBox.Show(Lang(100) + lstView.Items(lstView.SelectedIndices(0)).Text + " ." + vbNewLine + Lang(101), "Delete file", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 End Try
             Case 2 'Membership deletion
                 Try
-                    File.Delete(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(lstView.SelectedIndices(0)).Text)) + ".minf")
+                    File.Delete(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(lstView.SelectedIndices(0)).Text) + ".minf")
                     If Not Del Then MessageBox.Show(Lang(137), "Delete", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     If Not Del Then cmbType_SelectedIndexChanged(Nothing, Nothing)
                 Catch
-                    MessageBox.Show(Lang(100) + CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + " .", "Delete member", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                    MessageBox.Show(Lang(100) + lstView.Items(lstView.SelectedIndices(0)).Text + " .", "Delete member", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 End Try
 
         End Select
@@ -571,18 +568,18 @@ CleanUp:            Member.Close()
         If FBrowse.FolderPath = "" Then Exit Sub
 
         Try
-            File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(lstView.SelectedIndices(0)).Text)), FBrowse.FolderPath + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))
+            File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(lstView.SelectedIndices(0)).Text), FBrowse.FolderPath + lstView.Items(lstView.SelectedIndices(0)).Text)
             MessageBox.Show(Lang(102), "Unhide file", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             cmbType_SelectedIndexChanged(Nothing, Nothing)
         Catch
             Try
-                If (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))) Then
-                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text), FBrowse.FolderPath + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))
+                If (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text)) Then
+                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text, FBrowse.FolderPath + lstView.Items(lstView.SelectedIndices(0)).Text)
                     MessageBox.Show(Lang(102), "Unhide file", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     cmbType_SelectedIndexChanged(Nothing, Nothing)
                 End If
             Catch ex As Exception
-                MessageBox.Show(Lang(103) + CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + " .", "UnHide file", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                MessageBox.Show(Lang(103) + lstView.Items(lstView.SelectedIndices(0)).Text + " .", "UnHide file", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             End Try
         End Try
     End Sub
@@ -687,28 +684,25 @@ CleanUp:            Member.Close()
         Select Case cmbType.SelectedIndex
             Case 0, 1
                 Try
-                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(lstView.SelectedIndices(0)).Text)), Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))
+                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(lstView.SelectedIndices(0)).Text), Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text)
 
                     Dim myStartInfoR As New OpenNETCF.Diagnostics.ProcessStartInfo()
                     myStartInfoR.FileName = "Beam.exe"
-                    myStartInfoR.Arguments = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text)
+                    myStartInfoR.Arguments = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text
                     ' Start the process with the info we specified.
-                    Dim myProcessR As OpenNETCF.Diagnostics.Process
-                    myProcessR = (OpenNETCF.Diagnostics.Process.Start(myStartInfoR))
-                    myStartInfoR = Nothing
+                    OpenNETCF.Diagnostics.Process.Start(myStartInfoR)
                 Catch
                     Try
-                        If (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))) Then
+                        If (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text)) Then
 
                             Dim myStartInfoR As New OpenNETCF.Diagnostics.ProcessStartInfo()
                             myStartInfoR.FileName = "Beam.exe"
-                            myStartInfoR.Arguments = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text)
+                            myStartInfoR.Arguments = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text
                             ' Start the process with the info we specified.
-                            Dim myProcessR As OpenNETCF.Diagnostics.Process
-                            myProcessR = (OpenNETCF.Diagnostics.Process.Start(myStartInfoR))
+                            OpenNETCF.Diagnostics.Process.Start(myStartInfoR)
                         End If
                     Catch ex As Exception
-                        MessageBox.Show(CStr(lstView.Items(lstView.SelectedIndices(0)).Text) + vbNewLine + ex.Message, "Beam", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                        MessageBox.Show(lstView.Items(lstView.SelectedIndices(0)).Text + vbNewLine + ex.Message, "Beam", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                     End Try
                 End Try
         End Select
@@ -719,11 +713,11 @@ CleanUp:            Member.Close()
         Select Case cmbType.SelectedIndex
             Case 0, 1
                 Try
-                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(lstView.SelectedIndices(0)).Text)), Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))
-                    Dim st As String = InputBox(Lang(105), "Rename file", CStr(lstView.Items(lstView.SelectedIndices(0)).Text))
-                    If st = "" Or st = CStr(lstView.Items(lstView.SelectedIndices(0)).Text) Then Exit Sub
+                    File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(lstView.SelectedIndices(0)).Text), Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text)
+                    Dim st As String = InputBox(Lang(105), "Rename file", lstView.Items(lstView.SelectedIndices(0)).Text)
+                    If st = "" Or st = lstView.Items(lstView.SelectedIndices(0)).Text Then Exit Sub
                     Try
-                        File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text), Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(st))
+                        File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text, Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(st))
                         cmbType_SelectedIndexChanged(Nothing, Nothing)
                     Catch ex As Exception
                         MessageBox.Show(Lang(106) + vbNewLine + ex.Message, "Rename", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
@@ -731,11 +725,11 @@ CleanUp:            Member.Close()
 
                 Catch
                     Try
-                        If (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text))) Then
-                            Dim st As String = InputBox(Lang(105), "Rename file", CStr(lstView.Items(lstView.SelectedIndices(0)).Text))
-                            If st = "" Or st = CStr(lstView.Items(lstView.SelectedIndices(0)).Text) Then Exit Sub
+                        If (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text)) Then
+                            Dim st As String = InputBox(Lang(105), "Rename file", lstView.Items(lstView.SelectedIndices(0)).Text)
+                            If st = "" Or st = lstView.Items(lstView.SelectedIndices(0)).Text Then Exit Sub
                             Try
-                                File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(lstView.SelectedIndices(0)).Text), Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(st))
+                                File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(lstView.SelectedIndices(0)).Text, Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(st))
                                 cmbType_SelectedIndexChanged(Nothing, Nothing)
                             Catch ex As Exception
                                 MessageBox.Show(Lang(106) + vbNewLine + ex.Message, "Rename", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
@@ -762,14 +756,14 @@ CleanUp:            Member.Close()
                 lblPass.Text = CStr(((i + 1) * 100) \ lstView.Items.Count) + "%"
                 Application.DoEvents()
                 Try
-                    If File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(i).Text))) Then
-                        File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(CStr(lstView.Items(i).Text)), FBrowse.FolderPath + CStr(lstView.Items(i).Text))
-                    ElseIf (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(i).Text))) Then
-                        File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + CStr(lstView.Items(i).Text), FBrowse.FolderPath + CStr(lstView.Items(i).Text))
+                    If File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(i).Text)) Then
+                        File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\" + Enc(lstView.Items(i).Text), FBrowse.FolderPath + lstView.Items(i).Text)
+                    ElseIf (File.Exists(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(i).Text)) Then
+                        File.Move(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetModules()(0).FullyQualifiedName) + "\Temp\" + lstView.Items(i).Text, FBrowse.FolderPath + lstView.Items(i).Text)
 
                     End If
                 Catch
-                    MessageBox.Show(Lang(103) + CStr(lstView.Items(i).Text) + " .", "UnHide all", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                    MessageBox.Show(Lang(103) + lstView.Items(i).Text + " .", "UnHide all", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                 End Try
             End If
         Next
