@@ -5,9 +5,9 @@ Module Codes
     Public ProgramPath As String
     Public FrmPass As FrmP
     Public Member As FrmMembership
-    Public FN As String
-    Public II As Integer
-    Public EnF As Boolean
+    Public PropertiesFile As String
+    Public PropertiesImageIndex As Integer
+    Public PropertiesEncrypted As Boolean
     Public memChanges As Boolean
     Public memType As String
     Public memUser As String
@@ -18,7 +18,6 @@ Module Codes
     ''' Integer division truncates at each step, so 1536 gives "1 KB" and 1048575 gives "1023 KB".
     ''' </summary>
     Function GetSize(ByVal Size As Integer) As String
-        Dim Val As Integer = Size
         If Size < 1024 Then
             Return Size & " Byte"
         Else

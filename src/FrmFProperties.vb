@@ -58,7 +58,7 @@ Public Class FrmFProperties
     End Sub
     Private Sub FrmFProperties_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadLanguage()
-        ShowFile(Codes.FN, Codes.II, Codes.EnF)
+        ShowFile(Codes.PropertiesFile, Codes.PropertiesImageIndex, Codes.PropertiesEncrypted)
     End Sub
 
     Private Sub FrmFProperties_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize

@@ -922,15 +922,15 @@ FC:     FC.Finish()
         Select Case lstView.Items(lstView.SelectedIndices(0)).ImageIndex
             Case 6
                 If cmbType.SelectedIndex = 0 Then Ex = ".tmnenc" Else Ex = ".docenc"
-                FN = lstView.Items(lstView.SelectedIndices(0)).Text + Ex
-                II = lstView.Items(lstView.SelectedIndices(0)).ImageIndex
-                EnF = True
+                PropertiesFile = lstView.Items(lstView.SelectedIndices(0)).Text + Ex
+                PropertiesImageIndex = lstView.Items(lstView.SelectedIndices(0)).ImageIndex
+                PropertiesEncrypted = True
                 Dim Fx As New FrmFProperties
                 Fx.ShowDialog()
             Case Else
-                FN = lstView.Items(lstView.SelectedIndices(0)).Text
-                II = lstView.Items(lstView.SelectedIndices(0)).ImageIndex
-                EnF = False
+                PropertiesFile = lstView.Items(lstView.SelectedIndices(0)).Text
+                PropertiesImageIndex = lstView.Items(lstView.SelectedIndices(0)).ImageIndex
+                PropertiesEncrypted = False
                 Dim Fx As New FrmFProperties
                 Fx.ShowDialog()
         End Select
