@@ -113,14 +113,13 @@ Public Class FrmH
         If ScrHeight < Screen.PrimaryScreen.Bounds.Width Then ScrHeight = Screen.PrimaryScreen.Bounds.Width
         ' Square screens count as 320 when 240 pixels wide, otherwise as 640.
         If Screen.PrimaryScreen.Bounds.Height = Screen.PrimaryScreen.Bounds.Width Then
-            If Screen.PrimaryScreen.Bounds.Height = "240" Then
-                ScrHeight = "320"
+            If Screen.PrimaryScreen.Bounds.Height = 240 Then
+                ScrHeight = 320
             Else
-                ScrHeight = "640"
+                ScrHeight = 640
             End If
         End If
-        Dim XSize As Integer = ((ScrHeight * Size) \ 640)
-        Return XSize
+        Return (ScrHeight * Size) \ 640
     End Function
 
     Public Const How1 As String = "If you installed the program to the main memory and tried to hide a file from the storage card you may meet problems ." & vbCrLf & vbCrLf & _

@@ -52,10 +52,10 @@ Public Class FrmHelp
         If Screen.PrimaryScreen.Bounds.Height < Screen.PrimaryScreen.Bounds.Width Then TmpBS = Screen.PrimaryScreen.Bounds.Width
         ' A square screen is treated as a 320-pixel long side when it is 240, otherwise as 640.
         If Screen.PrimaryScreen.Bounds.Height = Screen.PrimaryScreen.Bounds.Width Then
-            If Screen.PrimaryScreen.Bounds.Height = "240" Then
-                TmpBS = "320"
+            If Screen.PrimaryScreen.Bounds.Height = 240 Then
+                TmpBS = 320
             Else
-                TmpBS = "640"
+                TmpBS = 640
             End If
         End If
         Return (TmpBS * Size) \ 640

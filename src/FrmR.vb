@@ -31,8 +31,8 @@ Public Class FrmR
 
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
 
-        Dim FrmAboutt As New FrmAbout
-        FrmAboutt.ShowDialog()
+        Dim FA As New FrmAbout
+        FA.ShowDialog()
     End Sub
     Private Sub FrmRegister_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call LoadLanguage()

@@ -106,9 +106,9 @@ Public Class FrmS
     End Sub
 
     Private Sub txtPass_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPass.KeyPress
-        ' Enter (13) submits like the button. Sender and e are Nothing here, so the handler must
+        ' Enter submits like the button. Sender and e are Nothing here, so the handler must
         ' not use them.
-        If Asc(e.KeyChar) = 13 Then Button2_Click(Nothing, Nothing)
+        If Asc(e.KeyChar) = Keys.Enter Then Button2_Click(Nothing, Nothing)
     End Sub
 
     Private Sub FrmSecurity_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize

@@ -82,14 +82,14 @@ Public Class FrmSecurity
             Hide_my_stuff.FrmPass.txtP.Focus()
             Me.Close()
         Else
-            MessageBox.Show("Invaild old password" + Chr(13) + Chr(10) + "Program exits", "Change password", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            MessageBox.Show("Invaild old password" + vbCrLf + "Program exits", "Change password", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             Application.Exit()
         End If
         Button2.Enabled = True
     End Sub
 
     Private Sub txtPass_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPass.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' The handler is called with Nothing arguments, so it must not use sender or e.
             Me.Button2_Click(Nothing, Nothing)
         End If
