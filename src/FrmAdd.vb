@@ -11,7 +11,7 @@ Public Class FrmAdd
 
     End Sub
 
-    Public C As Boolean
+    Public Cancelled As Boolean
     Sub LoadLanguage()
         lblPass.Text = Lang(19)
         Label1.Text = Lang(20)
@@ -32,12 +32,12 @@ Public Class FrmAdd
         ' With an empty folder the loop does nothing and the done message still shows.
         prg.Maximum = Files.Length
         For I As Integer = 0 To Files.Length - 1
-            ' Pumps messages so a Cancel tap can set C while the loop runs.
+            ' Pumps messages so a Cancel tap can set Cancelled while the loop runs.
             System.Windows.Forms.Application.DoEvents()
             ' Cancel only takes effect between files; the flag is cleared so the next run does not
             ' stop at once.
-            If C Then
-                C = False
+            If Cancelled Then
+                Cancelled = False
                 GoTo Finish
             End If
             lblFile.Text = FBrowse.GetName(Files(I))
@@ -97,6 +97,6 @@ Finish:
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        C = True
+        Cancelled = True
     End Sub
 End Class

@@ -3,7 +3,7 @@ Imports OpenNETCF.IO
 Imports System.Runtime.InteropServices
 Imports Hide_My_Stuff.Languages
 ''' <summary>
-''' Folder browser. Picking a file stores its full path in ProgramPath and closes the form; Cancel
+''' File browser. Picking a file stores its full path in ProgramPath and closes the form; Cancel
 ''' closes without setting it.
 ''' </summary>
 Public Class FrmB

@@ -1,6 +1,6 @@
 Public Class FrmEncrypt
     Private CancelE As Boolean
-    Private Ex As Boolean
+    Private Finished As Boolean
     Public Sub LoadLanguage()
 
         lbl1.Text = Lang(27)
@@ -14,7 +14,7 @@ Public Class FrmEncrypt
         lblFile.Text = File
         prg.Value = 0
         CancelE = False
-        Ex = False
+        Finished = False
         lblPass.Text = Lang(26)
         Me.Text = lblPass.Text
         Me.Show()
@@ -108,7 +108,7 @@ Public Class FrmEncrypt
         End Try
     End Function
     Public Sub Finish()
-        Ex = True
+        Finished = True
         Codes.FrmPass.cmbType_SelectedIndexChanged(Nothing, Nothing)
         Me.Close()
     End Sub
@@ -117,7 +117,7 @@ Public Class FrmEncrypt
 
         lblFile.Text = System.IO.Path.GetFileNameWithoutExtension(File)
         prg.Value = 0
-        Ex = False
+        Finished = False
         CancelE = False
         lblPass.Text = Lang(65)
         Me.Text = lblPass.Text
@@ -134,7 +134,7 @@ Public Class FrmEncrypt
             Dim x As String
             Dim s As Integer
             Dim b(), bd() As Byte
-            Dim max As String
+            Dim block As String
             Dim str As String
 
             prg.Maximum = 50
@@ -143,15 +143,15 @@ Public Class FrmEncrypt
                 ReDim b(255)
                 x = ""
                 d1.Read(b, 0, 256)
-                max = System.Text.Encoding.GetEncoding(1252).GetString(b, 0, b.Length)
-                If max.EndsWith("•") = False Then
+                block = System.Text.Encoding.GetEncoding(1252).GetString(b, 0, b.Length)
+                If block.EndsWith("•") = False Then
                     Dim k1 As Integer
-                    k1 = InStrRev(max, "•")
+                    k1 = InStrRev(block, "•")
                     d1.Position -= (256 - k1)
-                    max = max.Substring(0, k1)
+                    block = block.Substring(0, k1)
                 End If
                 prg.Value = ((s + 1) * 50 \ (d1.Length \ 256))
-                K = Split(max, "•")
+                K = Split(block, "•")
                 Dim zz As Integer
                 For zz = 0 To K.Length - 2
                     x &= DecLetter(K(zz))
@@ -216,7 +216,7 @@ Public Class FrmEncrypt
     End Sub
 
     Private Sub FrmEncrypt_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        If Not Ex Then
+        If Not Finished Then
             e.Cancel = True
         End If
     End Sub
