@@ -125,7 +125,7 @@ Public Class FrmB
         End If
     End Sub
 
-    Private Sub FrmBrowse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadLanguage()
         lstItems.Columns(0).Width = lstItems.Width - 50
     End Sub
@@ -150,7 +150,7 @@ Public Class FrmB
         MessageBox.Show(Lang(60), "Search", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
     End Sub
 
-    Private Sub FrmBrowse_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FrmB_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Layout errors are ignored so that one failed assignment does not stop the rest.
         On Error Resume Next
 

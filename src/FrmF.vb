@@ -82,7 +82,7 @@ Public Class FrmF
         FBrowse.FolderPath = txtPath.Text + lblFolder.Text + "\"
         Me.Close()
     End Sub
-    Private Sub FrmFolder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmF_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadLanguage()
         lst.Columns(0).Width = lst.Width - 50
     End Sub
@@ -93,7 +93,7 @@ Public Class FrmF
             lblFolder.ForeColor = System.Drawing.Color.Navy
         End If
     End Sub
-    Private Sub FrmFolder_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FrmF_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         On Error Resume Next
         lst.Height = Me.Height - lst.Top - lblFolder.Height - 6
         lst.Width = Me.Width - lst.Left - 4

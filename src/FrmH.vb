@@ -138,14 +138,14 @@ Public Class FrmH
         "For more information :" & vbCrLf & _
         "Please see also "" I can't add files """
 
-    Private Sub FrmHelp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadLanguage()
     End Sub
 
     ''' <summary>
     ''' Keeps the panel filling the space under the header and the bar on its right edge.
     ''' </summary>
-    Private Sub FrmHelp_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FrmH_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         On Error Resume Next
         Pnl.Width = Me.Width
         Pnl.Height = Me.Height - Pnl.Top

@@ -68,7 +68,7 @@ Public Class FrmP
 
 #End Region
 
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMenu.Click
+    Private Sub mnuMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMenu.Click
         Application.Exit()
     End Sub
 
@@ -588,7 +588,7 @@ CleanUp:            Member.Close()
         MenuItem8_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub MenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
         Dim FA As New FrmAbout
         FA.ShowDialog()
     End Sub

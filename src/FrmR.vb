@@ -34,7 +34,7 @@ Public Class FrmR
         Dim FA As New FrmAbout
         FA.ShowDialog()
     End Sub
-    Private Sub FrmRegister_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call LoadLanguage()
         txtID.Text = CStr(Pass.GetDeviceIDX())
     End Sub
@@ -54,7 +54,7 @@ Public Class FrmR
         End If
     End Sub
 
-    Private Sub FrmRegister_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FrmR_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         ' Any assignment that fails is skipped and the remaining layout steps still run.
         On Error Resume Next

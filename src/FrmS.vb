@@ -66,7 +66,7 @@ Public Class FrmS
         End If
     End Sub
 
-    Private Sub FrmSecurity_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call LoadLanguage()
         ' This must run after LoadLanguage, which sets the inactive caption first; the file's
         ' presence then overrides it.
@@ -111,7 +111,7 @@ Public Class FrmS
         If Asc(e.KeyChar) = Keys.Enter Then Button2_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub FrmSecurity_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FrmS_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         On Error Resume Next
         Me.PictureUp.Width = Me.Width
         Me.lblPass.Width = Me.Width - Me.lblPass.Left

@@ -46,12 +46,12 @@ Public Class FrmMembership
     End Sub
 
 
-    Private Sub Member_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmMembership_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadLanguage()
         txtType.Focus()
     End Sub
 
-    Private Sub Member_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FrmMembership_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         'resize objects to be responsive
         On Error Resume Next
 
