@@ -109,17 +109,17 @@ Public Class FrmH
     ''' = 320 * 644 \ 640 = 322.
     ''' </summary>
     Private Function GSize(ByVal Size As Integer) As Integer
-        Dim ScrHeight As Integer = Screen.PrimaryScreen.Bounds.Height
-        If ScrHeight < Screen.PrimaryScreen.Bounds.Width Then ScrHeight = Screen.PrimaryScreen.Bounds.Width
+        Dim LongSide As Integer = Screen.PrimaryScreen.Bounds.Height
+        If LongSide < Screen.PrimaryScreen.Bounds.Width Then LongSide = Screen.PrimaryScreen.Bounds.Width
         ' Square screens count as 320 when 240 pixels wide, otherwise as 640.
         If Screen.PrimaryScreen.Bounds.Height = Screen.PrimaryScreen.Bounds.Width Then
             If Screen.PrimaryScreen.Bounds.Height = 240 Then
-                ScrHeight = 320
+                LongSide = 320
             Else
-                ScrHeight = 640
+                LongSide = 640
             End If
         End If
-        Return (ScrHeight * Size) \ 640
+        Return (LongSide * Size) \ 640
     End Function
 
     Public Const How1 As String = "If you installed the program to the main memory and tried to hide a file from the storage card you may meet problems ." & vbCrLf & vbCrLf & _
